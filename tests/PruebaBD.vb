@@ -1,0 +1,97 @@
+Imports System.Collections.ObjectModel
+Imports System.Reflection
+Imports Microsoft.VisualBasic.ApplicationServices
+Imports MySql.Data.MySqlClient
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Base of the tests: makes the database prueba_admin with clientes (PRIMARY and nom_ciu on
+''' nombre,ciudad, two rows) and facturas (PRIMARY only) before each test, and drops it after.
+''' </summary>
+Public MustInherit Class PruebaBD
+    Implements IDisposable
+    Protected Const BD As String = "prueba_admin"
+    Protected f As frmAdminBD
+
+    Public Sub New()
+        Sql("DROP DATABASE IF EXISTS " & BD)
+        Sql("CREATE DATABASE " & BD)
+        Sql("CREATE TABLE " & BD & ".clientes (id bigint auto_increment PRIMARY KEY, nombre varchar(50), ciudad varchar(50), INDEX nom_ciu (nombre, ciudad))")
+        Sql("CREATE TABLE " & BD & ".facturas (id bigint auto_increment PRIMARY KEY, total decimal(13,2))")
+        Sql("INSERT INTO " & BD & ".clientes (nombre, ciudad) VALUES (@p0, @p1), (@p2, @p3)", "Ana", "Lugo", "Luis", "Vigo")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If f IsNot Nothing Then f.Close()
+        Sql("DROP DATABASE IF EXISTS " & BD)
+    End Sub
+
+    ''' <summary>Runs SQL on the server, values as parameters @p0, @p1 ...</summary>
+    Protected Shared Function Sql(texto As String, ParamArray valores() As Object) As DataTable
+        Using cn As New MySqlConnection("Server=localhost;Port=3306;User Id=root;Password=")
+            Dim cmd As New MySqlCommand(texto, cn)
+            For i As Integer = 0 To valores.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, valores(i))
+            Next
+            Dim t As New DataTable
+            Call New MySqlDataAdapter(cmd).Fill(t)
+            Return t
+        End Using
+    End Function
+
+    ''' <summary>The first column of each row that the SQL gives.</summary>
+    Protected Shared Function Lista(texto As String, ParamArray valores() As Object) As List(Of String)
+        Return Sql(texto, valores).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()).ToList()
+    End Function
+
+    ''' <summary>Shows the form as the program starts it, with these command-line arguments.</summary>
+    Protected Function Abrir(ParamArray argumentos() As String) As frmAdminBD
+        GetType(ConsoleApplicationBase).GetProperty("InternalCommandLine", BindingFlags.NonPublic Or BindingFlags.Instance) _
+            .SetValue(Global.WindowsApplication1.My.MyProject.Application, New ReadOnlyCollection(Of String)(argumentos))
+        f = New frmAdminBD()
+        f.Show()
+        Return f
+    End Function
+
+    Protected Function Conectar(Optional argumento As String = "localhost," & BD & ",3306,root,") As frmAdminBD
+        Abrir(argumento)
+        f.btConectar.PerformClick()
+        Return f
+    End Function
+
+    Protected Shared Function Campo(objeto As Object, nombre As String) As Object
+        Return objeto.GetType().GetField(nombre, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(objeto)
+    End Function
+
+    ''' <summary>
+    ''' Runs accion while a timer answers every message box with respuesta and a file dialog of the
+    ''' form with archivo; gives the texts of the message boxes in order.
+    ''' </summary>
+    Protected Function Responder(accion As Action, Optional respuesta As DialogResult = DialogResult.OK, Optional archivo As String = Nothing) As List(Of String)
+        Dim textos As New List(Of String)
+        Dim reloj As New Timer With {.Interval = 50}
+        AddHandler reloj.Tick,
+            Sub()
+                For Each v As Form In Application.OpenForms.Cast(Of Form).ToList()
+                    If v.GetType().Name = "MessageBoxForm" Then
+                        textos.Add(Campo(v, "msgbox_text"))
+                        v.DialogResult = respuesta
+                    End If
+                Next
+                For Each d As FileDialog In {f.ofd, f.dlgSave}
+                    If d IsNot Nothing AndAlso CType(Campo(d, "form"), Form).Visible Then
+                        CType(Campo(d, "fileNameComboBox"), ComboBox).Text = archivo
+                        CType(Campo(d, "openSaveButton"), Button).PerformClick()
+                    End If
+                Next
+            End Sub
+        reloj.Start()
+        Try
+            accion()
+        Finally
+            reloj.Stop()
+        End Try
+        Return textos
+    End Function
+End Class
