@@ -308,9 +308,10 @@ Public Class frmAdminBD
             ' SHOW INDEX returns one row per indexed column, Key_name in column 2 and Column_name
             ' in column 4. Adjacent rows with the same key name are merged, so the result relies
             ' on rows of one index being adjacent: (PRIMARY,id),(idx,a),(idx,b) gives PRIMARY | id
-            ' and idx | a,b. RowCount is sized to the raw row count, so spare rows stay blank.
+            ' and idx | a,b. RowCount is sized to the raw row count plus the new-record row, so
+            ' spare rows stay blank.
             If obTabla.Rows.Count > 0 Then
-                dgvIndex.RowCount = obTabla.Rows.Count
+                dgvIndex.RowCount = obTabla.Rows.Count + 1
                 Dim SP As Integer = 0
                 Dim IP As Integer = 0
                 Dim IndexAnt As String = ""
@@ -465,7 +466,7 @@ Public Class frmAdminBD
 
         ' Drops the trailing comma left by the last column or index.
         vSQL = vSQL.Substring(0, vSQL.Length - 1)
-        vSQL = vSQL + ") TYPE=MyISAM;"
+        vSQL = vSQL + ") ENGINE=MyISAM;"
 
         Try
             ' An existing table with this name is dropped before the CREATE runs; if the CREATE
@@ -520,7 +521,6 @@ Public Class frmAdminBD
             .HeaderText = "Tipo"
         End With
         With dgvT
-            .EditMode = DataGridViewEditMode.EditOnEnter
             .RowHeadersVisible = True
             .DataSource = Nothing
             For i As Integer = .Columns.Count - 1 To 0 Step -1
@@ -538,6 +538,7 @@ Public Class frmAdminBD
             .Item(1, 0).Value = "bigint"
             .Item(2, 0).Value = "20"
             .Item(3, 0).Value = "auto_increment"
+            .EditMode = DataGridViewEditMode.EditOnEnter
         End With
 
         With dgvIndex
