@@ -13,6 +13,11 @@ Public MustInherit Class PruebaBD
     Implements IDisposable
     Protected Const BD As String = "prueba_admin"
     Protected f As frmAdminBD
+    Private ReadOnly reloj As New Timer With {.Interval = 50}
+    Private ReadOnly textos As New List(Of String)
+    Private ReadOnly pulsados As New HashSet(Of FileDialog)
+    Private respuesta As DialogResult = DialogResult.OK
+    Private archivo As String
 
     Public Sub New()
         Sql("DROP DATABASE IF EXISTS " & BD)
@@ -20,9 +25,11 @@ Public MustInherit Class PruebaBD
         Sql("CREATE TABLE " & BD & ".clientes (id bigint auto_increment PRIMARY KEY, nombre varchar(50), ciudad varchar(50), INDEX nom_ciu (nombre, ciudad))")
         Sql("CREATE TABLE " & BD & ".facturas (id bigint auto_increment PRIMARY KEY, total decimal(13,2))")
         Sql("INSERT INTO " & BD & ".clientes (nombre, ciudad) VALUES (@p0, @p1), (@p2, @p3)", "Ana", "Lugo", "Luis", "Vigo")
+        AddHandler reloj.Tick, AddressOf Reloj_Tick
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        reloj.Stop()
         If f IsNot Nothing Then f.Close()
         Sql("DROP DATABASE IF EXISTS " & BD)
     End Sub
@@ -50,6 +57,7 @@ Public MustInherit Class PruebaBD
         GetType(ConsoleApplicationBase).GetProperty("InternalCommandLine", BindingFlags.NonPublic Or BindingFlags.Instance) _
             .SetValue(Global.WindowsApplication1.My.MyProject.Application, New ReadOnlyCollection(Of String)(argumentos))
         f = New frmAdminBD()
+        reloj.Start()
         f.Show()
         Return f
     End Function
@@ -60,38 +68,48 @@ Public MustInherit Class PruebaBD
         Return f
     End Function
 
+    ''' <summary>A private field of the object, declared on its type or on a base type.</summary>
     Protected Shared Function Campo(objeto As Object, nombre As String) As Object
-        Return objeto.GetType().GetField(nombre, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(objeto)
+        Dim tipo = objeto.GetType()
+        Do While tipo.GetField(nombre, BindingFlags.NonPublic Or BindingFlags.Instance) Is Nothing
+            tipo = tipo.BaseType
+        Loop
+        Return tipo.GetField(nombre, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(objeto)
     End Function
 
     ''' <summary>
-    ''' Runs accion while a timer answers every message box with respuesta and a file dialog of the
-    ''' form with archivo; gives the texts of the message boxes in order.
+    ''' Ticks while the form is open: answers every message box with respuesta, recording its text,
+    ''' and a file dialog of the form with archivo, so that no modal window blocks a test.
     ''' </summary>
+    Private Sub Reloj_Tick(sender As Object, e As EventArgs)
+        For Each v As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If v.GetType().Name = "MessageBoxForm" Then
+                textos.Add(Campo(v, "msgbox_text"))
+                v.DialogResult = respuesta
+                Return
+            End If
+        Next
+        ' The button is clicked once, after this tick, so that the tick can answer a message box
+        ' that the dialog shows.
+        For Each d As FileDialog In {f.ofd, f.dlgSave}
+            If d IsNot Nothing AndAlso CType(Campo(d, "form"), Form).Visible AndAlso pulsados.Add(d) Then
+                CType(Campo(d, "fileNameComboBox"), ComboBox).Text = archivo
+                f.BeginInvoke(New Action(AddressOf CType(Campo(d, "openSaveButton"), Button).PerformClick))
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Runs accion with these answers; gives the texts of the message boxes in order.</summary>
     Protected Function Responder(accion As Action, Optional respuesta As DialogResult = DialogResult.OK, Optional archivo As String = Nothing) As List(Of String)
-        Dim textos As New List(Of String)
-        Dim reloj As New Timer With {.Interval = 50}
-        AddHandler reloj.Tick,
-            Sub()
-                For Each v As Form In Application.OpenForms.Cast(Of Form).ToList()
-                    If v.GetType().Name = "MessageBoxForm" Then
-                        textos.Add(Campo(v, "msgbox_text"))
-                        v.DialogResult = respuesta
-                    End If
-                Next
-                For Each d As FileDialog In {f.ofd, f.dlgSave}
-                    If d IsNot Nothing AndAlso CType(Campo(d, "form"), Form).Visible Then
-                        CType(Campo(d, "fileNameComboBox"), ComboBox).Text = archivo
-                        CType(Campo(d, "openSaveButton"), Button).PerformClick()
-                    End If
-                Next
-            End Sub
-        reloj.Start()
+        textos.Clear()
+        pulsados.Clear()
+        Me.respuesta = respuesta
+        Me.archivo = archivo
         Try
             accion()
         Finally
-            reloj.Stop()
+            Me.respuesta = DialogResult.OK
         End Try
-        Return textos
+        Return textos.ToList()
     End Function
 End Class

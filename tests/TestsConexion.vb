@@ -60,8 +60,8 @@ Public Class TestsConexion
         ' Only text that begins with SELECT gets the LIMIT of Mostrar.
         f.txtLimite.Text = "1"
         f.txtSQL.Text = "SHOW TABLES"
-        f.btEjecutarSQL.PerformClick()
-        Assert.Equal("2", f.lbSeleccionados.Text)
+        Assert.Empty(Responder(Sub() f.btEjecutarSQL.PerformClick()))
+        Assert.Equal("facturas", f.dgv(0, 1).Value)
 
         ' Enter in a Mostrar with no digit: the message, 100, then the query runs.
         f.txtSQL.Text = "SELECT * FROM clientes"
