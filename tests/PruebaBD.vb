@@ -53,23 +53,21 @@ Public MustInherit Class PruebaBD
     End Function
 
     ''' <summary>Shows the form as the program starts it, with these command-line arguments.</summary>
-    Protected Function Abrir(ParamArray argumentos() As String) As frmAdminBD
+    Protected Sub Abrir(ParamArray argumentos() As String)
         GetType(ConsoleApplicationBase).GetProperty("InternalCommandLine", BindingFlags.NonPublic Or BindingFlags.Instance) _
             .SetValue(Global.WindowsApplication1.My.MyProject.Application, New ReadOnlyCollection(Of String)(argumentos))
         f = New frmAdminBD()
         reloj.Start()
         f.Show()
-        Return f
-    End Function
+    End Sub
 
-    Protected Function Conectar(Optional argumento As String = "localhost," & BD & ",3306,root,") As frmAdminBD
+    Protected Sub Conectar(Optional argumento As String = "localhost," & BD & ",3306,root,")
         Abrir(argumento)
         f.btConectar.PerformClick()
-        Return f
-    End Function
+    End Sub
 
     ''' <summary>A private field of the object, declared on its type or on a base type.</summary>
-    Protected Shared Function Campo(objeto As Object, nombre As String) As Object
+    Private Shared Function Campo(objeto As Object, nombre As String) As Object
         Dim tipo = objeto.GetType()
         Do While tipo.GetField(nombre, BindingFlags.NonPublic Or BindingFlags.Instance) Is Nothing
             tipo = tipo.BaseType
