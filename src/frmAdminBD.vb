@@ -15,30 +15,37 @@ Public Class frmAdminBD
     Dim obComando As MySqlCommand
     Dim vSQL As String
     Private BindingSource1 As New BindingSource()
+    Private vRutaContraseña As String = "" 'Fichero de opciones con la contraseña para Dumpea.bat
 
     'Abre la base de datos
     Public Sub AbrirConexion()
-        ' Replaces cn with a connection built from the five text fields. Only MySqlException is
-        ' caught; on failure cn stays assigned but closed.
-        Dim strConexion As String
+        ' Replaces cn with a connection built from the five text fields; on failure cn stays
+        ' assigned but closed.
+        Dim strConexion As New MySqlConnectionStringBuilder
 
-        'Inicializar la cadena de conexión
-        strConexion = "Data Source=" + txtServidor.Text + ";Database=" + txtBD.Text + _
-                       ";Port=" + txtPuerto.Text + ";User Id=" + txtUsuario.Text + ";Password=" + txtContraseña.Text
-        cn = New MySqlConnection(strConexion)
+        cn = New MySqlConnection
         Try
+            'Inicializar la cadena de conexión
+            ' The builder quotes each value, so a ; or = in the password stays part of it, and a
+            ' port that is not a number fails like any other value that does not connect.
+            strConexion.Server = txtServidor.Text
+            strConexion.Database = txtBD.Text
+            strConexion.Port = txtPuerto.Text
+            strConexion.UserID = txtUsuario.Text
+            strConexion.Password = txtContraseña.Text
+            cn.ConnectionString = strConexion.ConnectionString
             'Intentamos abrir la base de datos
             cn.Open()
 
-        Catch exc As MySqlException
+        Catch exc As Exception
             'Si se produjo un error, avisamos de que no se pudo conectar.
             MessageBox.Show("No se ha podido establecer la conexión con la base de datos.")
         End Try
     End Sub
 
     Private Sub frmAdminBD_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        ' The backup and restore buttons write this file with the user name and password on its
-        ' command lines; it is deleted when the form closes.
+        ' The backup and restore buttons write this file with the user name on its command lines,
+        ' and the password to the file of FicheroContraseña; both are deleted when the form closes.
         Dim vRuta As String = Environment.CurrentDirectory & "\Dumpea.bat"
         'Al cerrar el programa, cerramos la conexión con la base de datos
         Try
@@ -48,6 +55,7 @@ Public Class frmAdminBD
         Catch
         End Try
         If System.IO.File.Exists(vRuta) Then My.Computer.FileSystem.DeleteFile(vRuta)
+        If System.IO.File.Exists(vRutaContraseña) Then My.Computer.FileSystem.DeleteFile(vRutaContraseña)
     End Sub
 #End Region
 
@@ -82,6 +90,18 @@ Public Class frmAdminBD
         sb.Append("\"c, barras * 2)
         sb.Append(""""c)
         Return sb.ToString()
+    End Function
+
+    ''' <summary>
+    ''' Writes the password to an option file of the MySQL client tools in the user's temporary
+    ''' folder, so that it is on no line of Dumpea.bat nor on a command line; the tools read it
+    ''' through --defaults-extra-file, which must come before their other options. Backslashes
+    ''' and quotes are escaped inside the quoted value: a"b\ is written password="a\"b\\".
+    ''' </summary>
+    Private Function FicheroContraseña() As String
+        If vRutaContraseña = "" Then vRutaContraseña = Path.GetTempFileName()
+        File.WriteAllText(vRutaContraseña, "[client]" & vbCrLf & "password=""" & txtContraseña.Text.Replace("\", "\\").Replace("""", "\""") & """" & vbCrLf)
+        Return vRutaContraseña
     End Function
 
     Private Sub frmAdminBD_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -204,10 +224,9 @@ Public Class frmAdminBD
         Dim vLimite As String = ""
 
         dgv.DataSource = Nothing
-        ' Needs at least six characters of SQL. LIMIT is added only to text beginning with SELECT,
-        ' with no check for an existing LIMIT: SELECT * from t with 500 becomes SELECT * from t
-        ' LIMIT 500.
-        If txtSQL.Text.ToUpper.Substring(0, 6) = "SELECT" And txtLimite.Text <> "" Then
+        ' LIMIT is added only to text beginning with SELECT, with no check for an existing LIMIT:
+        ' SELECT * from t with 500 becomes SELECT * from t LIMIT 500.
+        If txtSQL.Text.ToUpper.StartsWith("SELECT") And txtLimite.Text <> "" Then
             vLimite = " LIMIT " & txtLimite.Text
         End If
 
@@ -348,9 +367,11 @@ Public Class frmAdminBD
     End Sub
 
     Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
-        ' Insert in dgvT adds an empty row above the current one, never above the first row; the
-        ' key is consumed even when nothing is inserted.
+        ' Insert in dgvT adds an empty row above the current one, never above the first row, and
+        ' only in the new-table grid: the structure view is bound to its DataTable, and an empty
+        ' grid has no current row. The key is consumed even when nothing is inserted.
         If dgvT.Focused AndAlso keyData = Keys.Insert Then
+            If dgvT.DataSource IsNot Nothing OrElse dgvT.CurrentRow Is Nothing Then Return True
 
             Dim Filaactual As Integer = dgvT.CurrentRow.Index
             If Filaactual > 0 Then
@@ -412,7 +433,7 @@ Public Class frmAdminBD
         ' Only INSERT, UPDATE, DELETE and ALTER at the very start, in any case, go to
         ' ExecuteNonQuery. Everything else, including CREATE, DROP or text starting with a space,
         ' goes through SeleccionarRegistros.
-        If txtSQL.Text.ToUpper.Substring(0, 6) <> "INSERT" And txtSQL.Text.ToUpper.Substring(0, 6) <> "UPDATE" And txtSQL.Text.ToUpper.Substring(0, 6) <> "DELETE" And txtSQL.Text.ToUpper.Substring(0, 5) <> "ALTER" Then
+        If Not txtSQL.Text.ToUpper.StartsWith("INSERT") And Not txtSQL.Text.ToUpper.StartsWith("UPDATE") And Not txtSQL.Text.ToUpper.StartsWith("DELETE") And Not txtSQL.Text.ToUpper.StartsWith("ALTER") Then
             SeleccionarRegistros()
         Else
             Try
@@ -469,8 +490,11 @@ Public Class frmAdminBD
         vSQL = vSQL + ") ENGINE=MyISAM;"
 
         Try
-            ' An existing table with this name is dropped before the CREATE runs; if the CREATE
-            ' then fails, the old table is already gone.
+            ' An existing table with this name is dropped before the CREATE runs, once the user
+            ' agrees to lose it; if the CREATE then fails, the old table is already gone.
+            obComando = New MySqlCommand("SELECT COUNT(*) FROM information_schema.tables WHERE table_schema = DATABASE() AND table_name = @tabla", cn)
+            obComando.Parameters.AddWithValue("@tabla", txtNombreTabla.Text)
+            If obComando.ExecuteScalar() > 0 AndAlso MessageBox.Show("Estas Seguro de Borrar la tabla (" & txtNombreTabla.Text & ")", "REEMPLAZAR TABLA DE LA B.D.", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) <> MsgBoxResult.Yes Then Exit Sub
             obComando = New MySqlCommand("DROP TABLE IF EXISTS " & txtNombreTabla.Text, cn)
             obComando.ExecuteNonQuery()
             obComando = New MySqlCommand(vSQL, cn)
@@ -842,6 +866,8 @@ Public Class frmAdminBD
     End Sub
 
     Private Sub btEliminarIndice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btEliminarIndice.Click
+        ' A blank spare row of the grid names no index.
+        If dgvIndex.CurrentRow.Cells(0).Value Is Nothing Then Exit Sub
         If MessageBox.Show("Estas Seguro de Borrar el Indice (" & dgvIndex.CurrentRow.Cells(0).Value & ")", "ELIMINAR INDICE DE LA TABLA", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) <> MsgBoxResult.Yes Then Exit Sub
         ' Same PRIMARY prefix rule as btGrabarIndice, since DROP PRIMARY KEY takes no name.
         If dgvIndex.CurrentRow.Cells(0).Value.Length > 6 Then
@@ -891,13 +917,11 @@ Public Class frmAdminBD
             Exit Sub
         End If
 
-        ' The password is joined to -p because the MySQL client tools treat -p followed by a space
-        ' as a request to prompt.
-        If txtContraseña.Text <> "" Then vpassword = " -p" & ArgumentoLote(txtContraseña.Text)
-        Dim vLinea1 As String = ArgumentoLote(vRutaVB & "mysqlcheck") & " -u" & ArgumentoLote(txtUsuario.Text) & vpassword & " --host=" & ArgumentoLote(txtServidor.Text) & " --port=" & ArgumentoLote(txtPuerto.Text) & " --databases " & ArgumentoLote(txtBD.Text) & " --auto-repair"
+        If txtContraseña.Text <> "" Then vpassword = " --defaults-extra-file=" & ArgumentoLote(FicheroContraseña())
+        Dim vLinea1 As String = ArgumentoLote(vRutaVB & "mysqlcheck") & vpassword & " -u" & ArgumentoLote(txtUsuario.Text) & " --host=" & ArgumentoLote(txtServidor.Text) & " --port=" & ArgumentoLote(txtPuerto.Text) & " --databases " & ArgumentoLote(txtBD.Text) & " --auto-repair"
         ' --databases puts CREATE DATABASE and USE into the dump, which btRestauraBD relies on
         ' since it passes no database name.
-        Dim vLinea2 As String = ArgumentoLote(vRutaVB & "mysqldump") & " -u" & ArgumentoLote(txtUsuario.Text) & vpassword & " --host=" & ArgumentoLote(txtServidor.Text) & " --port=" & ArgumentoLote(txtPuerto.Text) & " --databases " & ArgumentoLote(txtBD.Text) & " --add-drop-table > " & ArgumentoLote(txtRutaDestino.Text)
+        Dim vLinea2 As String = ArgumentoLote(vRutaVB & "mysqldump") & vpassword & " -u" & ArgumentoLote(txtUsuario.Text) & " --host=" & ArgumentoLote(txtServidor.Text) & " --port=" & ArgumentoLote(txtPuerto.Text) & " --databases " & ArgumentoLote(txtBD.Text) & " --add-drop-table > " & ArgumentoLote(txtRutaDestino.Text)
         swFich.WriteLine(vLinea1)
         swFich.WriteLine(vLinea2)
         swFich.Close()
@@ -947,10 +971,10 @@ Public Class frmAdminBD
             swFich.Close()
             Exit Sub
         End If
-        If txtContraseña.Text <> "" Then vpassword = " -p" & ArgumentoLote(txtContraseña.Text)
+        If txtContraseña.Text <> "" Then vpassword = " --defaults-extra-file=" & ArgumentoLote(FicheroContraseña())
         ' Database and table are given positionally without --databases, so the file has no USE
         ' line and loads into whichever database btRestaurarTabla names.
-        Dim vLinea1 As String = ArgumentoLote(vRutaVB & "mysqldump") & " -u" & ArgumentoLote(txtUsuario.Text) & vpassword & " --host=" & ArgumentoLote(txtServidor.Text) & " --port=" & ArgumentoLote(txtPuerto.Text) & " " & ArgumentoLote(txtBD.Text) & " " & ArgumentoLote(cbTablas.Text) & " > " & ArgumentoLote(titulo)
+        Dim vLinea1 As String = ArgumentoLote(vRutaVB & "mysqldump") & vpassword & " -u" & ArgumentoLote(txtUsuario.Text) & " --host=" & ArgumentoLote(txtServidor.Text) & " --port=" & ArgumentoLote(txtPuerto.Text) & " " & ArgumentoLote(txtBD.Text) & " " & ArgumentoLote(cbTablas.Text) & " > " & ArgumentoLote(titulo)
         swFich.WriteLine(vLinea1)
         swFich.Close()
 
@@ -983,9 +1007,9 @@ Public Class frmAdminBD
             swFich.Close()
             Exit Sub
         End If
-        If txtContraseña.Text <> "" Then vpassword = " -p" & ArgumentoLote(txtContraseña.Text)
+        If txtContraseña.Text <> "" Then vpassword = " --defaults-extra-file=" & ArgumentoLote(FicheroContraseña())
         ' The database name is passed to mysql, so the file is loaded into the database in txtBD.
-        Dim vLinea1 As String = ArgumentoLote(vRutaVB & "mysql") & " -u" & ArgumentoLote(txtUsuario.Text) & vpassword & " --host=" & ArgumentoLote(txtServidor.Text) & " --port=" & ArgumentoLote(txtPuerto.Text) & " " & ArgumentoLote(txtBD.Text) & " < " & ArgumentoLote(titulo)
+        Dim vLinea1 As String = ArgumentoLote(vRutaVB & "mysql") & vpassword & " -u" & ArgumentoLote(txtUsuario.Text) & " --host=" & ArgumentoLote(txtServidor.Text) & " --port=" & ArgumentoLote(txtPuerto.Text) & " " & ArgumentoLote(txtBD.Text) & " < " & ArgumentoLote(titulo)
         swFich.WriteLine(vLinea1)
         swFich.Close()
 
@@ -1019,8 +1043,8 @@ Public Class frmAdminBD
             swFich.Close()
             Exit Sub
         End If
-        If txtContraseña.Text <> "" Then vpassword = " -p" & ArgumentoLote(txtContraseña.Text)
-        Dim vLinea1 As String = ArgumentoLote(vRutaVB & "mysql") & " -u" & ArgumentoLote(txtUsuario.Text) & vpassword & " --host=" & ArgumentoLote(txtServidor.Text) & " --port=" & ArgumentoLote(txtPuerto.Text) & " < " & ArgumentoLote(titulo)
+        If txtContraseña.Text <> "" Then vpassword = " --defaults-extra-file=" & ArgumentoLote(FicheroContraseña())
+        Dim vLinea1 As String = ArgumentoLote(vRutaVB & "mysql") & vpassword & " -u" & ArgumentoLote(txtUsuario.Text) & " --host=" & ArgumentoLote(txtServidor.Text) & " --port=" & ArgumentoLote(txtPuerto.Text) & " < " & ArgumentoLote(titulo)
         swFich.WriteLine(vLinea1)
         swFich.Close()
 

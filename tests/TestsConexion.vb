@@ -13,18 +13,27 @@ Public Class TestsConexion
 
     <Fact>
     Public Sub Conectar_lista_las_tablas_y_muestra_la_primera()
-        Conectar()
-        Assert.Equal({"clientes", "facturas"}, f.cbTablas.Items.Cast(Of Object).Select(Function(t) t.ToString()))
-        Assert.Equal("clientes", f.cbTablas.Text)
-        Assert.Equal("Ana", f.dgv.Item(1, 0).Value)
-        Assert.Equal("2", f.lbSeleccionados.Text)
+        ' A ; or = in the password is part of it.
+        Sql("CREATE USER prueba_clave@localhost IDENTIFIED BY 'a;b=c'")
+        Try
+            Sql("GRANT ALL ON " & BD & ".* TO prueba_clave@localhost")
+            Conectar("localhost," & BD & ",3306,prueba_clave,a;b=c")
+            Assert.Equal({"clientes", "facturas"}, f.cbTablas.Items.Cast(Of Object).Select(Function(t) t.ToString()))
+            Assert.Equal("clientes", f.cbTablas.Text)
+            Assert.Equal("Ana", f.dgv.Item(1, 0).Value)
+            Assert.Equal("2", f.lbSeleccionados.Text)
+        Finally
+            Sql("DROP USER prueba_clave@localhost")
+        End Try
     End Sub
 
     <Fact>
     Public Sub Conectar_con_contraseña_erronea_lo_avisa()
-        Dim textos = Responder(Sub() Conectar("localhost," & BD & ",3306,root,mala"))
-        Assert.Equal("No se ha podido establecer la conexión con la base de datos.", textos(0))
-        Assert.Empty(f.cbTablas.Items)
+        For Each argumento In {"localhost," & BD & ",3306,root,mala", "localhost," & BD & ",abc,root,"}
+            Dim textos = Responder(Sub() Conectar(argumento))
+            Assert.Equal("No se ha podido establecer la conexión con la base de datos.", textos(0))
+            Assert.Empty(f.cbTablas.Items)
+        Next
     End Sub
 
     <Fact>
@@ -71,6 +80,10 @@ Public Class TestsConexion
         Assert.Equal({"Debes escribir un número"}, textos)
         Assert.Equal("100", f.txtLimite.Text)
         Assert.Equal("1", f.lbSeleccionados.Text)
+
+        ' A statement shorter than six characters runs too.
+        f.txtSQL.Text = "DO 1"
+        Assert.Empty(Responder(Sub() f.btEjecutarSQL.PerformClick()))
 
         f.txtSQL.Text = "SELECT * FROM noexiste"
         Assert.Contains("noexiste", Responder(Sub() f.btEjecutarSQL.PerformClick()).Single())

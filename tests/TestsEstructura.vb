@@ -14,6 +14,11 @@ Public Class TestsEstructura
             .Select(Function(r) CStr(r.Cells(0).Value & "|" & r.Cells(1).Value)).ToArray()
     End Function
 
+    Private Sub PulsarInsert()
+        f.dgvT.Focus()
+        GetType(frmAdminBD).GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {New Message(), Keys.Insert})
+    End Sub
+
     Private Function Columnas(tabla As String) As List(Of String)
         Return Lista("SHOW COLUMNS FROM " & BD & "." & tabla)
     End Function
@@ -31,7 +36,15 @@ Public Class TestsEstructura
 
     <Fact>
     Public Sub Nueva_tabla_con_tipo_elegido_insertar_fila_y_grabar()
-        EditarClientes()
+        ' Insert does nothing in an empty grid, nor in the structure of a table.
+        Abrir("localhost," & BD & ",3306,root,")
+        f.TabControl1.SelectedIndex = 1
+        PulsarInsert()
+        f.btConectar.PerformClick()
+        f.TabControl1.SelectedIndex = 1
+        f.dgvT.CurrentCell = f.dgvT(0, 1)
+        PulsarInsert()
+        Assert.Equal(4, f.dgvT.RowCount)
         f.btNuevaTabla.PerformClick()
         Dim t = f.dgvT
         Assert.Equal({"PRIMARY|id"}, Indices())
@@ -46,12 +59,15 @@ Public Class TestsEstructura
         ' Insert on the selected second row adds a blank row above it.
         t.CurrentCell = t(0, 1)
         t.EndEdit()
-        t.Focus()
-        GetType(frmAdminBD).GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {New Message(), Keys.Insert})
+        PulsarInsert()
         Assert.Null(t(0, 1).Value)
         Assert.Equal("nombre", t(0, 2).Value)
         t(0, 1).Value = "alta"
         t(1, 1).Value = "date"
+        ' An existing table is dropped only when the user agrees.
+        f.txtNombreTabla.Text = "facturas"
+        Assert.Equal({"Estas Seguro de Borrar la tabla (facturas)"}, Responder(Sub() f.btGrabarTabla.PerformClick(), DialogResult.No))
+        Assert.Equal({"id", "total"}, Columnas("facturas"))
         f.txtNombreTabla.Text = "nueva"
         Assert.Equal({"Tabla Creada"}, Responder(Sub() f.btGrabarTabla.PerformClick()))
         Assert.Equal({"id", "alta", "nombre"}, Columnas("nueva"))
@@ -147,6 +163,9 @@ Public Class TestsEstructura
     <Fact>
     Public Sub Eliminar_indice_pregunta_y_lo_borra()
         EditarClientes()
+        ' A blank spare row names no index.
+        f.dgvIndex.CurrentCell = f.dgvIndex(0, 2)
+        Assert.Empty(Responder(Sub() f.btEliminarIndice.PerformClick(), DialogResult.Yes))
         f.dgvIndex.CurrentCell = f.dgvIndex(0, 1)
         Assert.Equal({"Estas Seguro de Borrar el Indice (nom_ciu)"}, Responder(Sub() f.btEliminarIndice.PerformClick(), DialogResult.Yes))
         Assert.Equal({"PRIMARY|id"}, Indices())

@@ -30,15 +30,21 @@ Public Class TestsUtilidades
 
     <Fact>
     Public Sub Dumpear_base_de_datos_entrecomilla_cada_valor()
-        Abrir("localhost," & BD & ",3306,root,a""b%c\")
+        Abrir("localhost," & BD & ",3306,u""s%r\,a""b%c;d=e\")
         f.TabControl1.SelectedIndex = 2
         f.opMySQL.Checked = True
         f.cbUnidadMysql.SelectedIndex = 1
         f.txtRutaDestino.Text = "E:\copias\Datos_lunes.SQL"
         Assert.IsType(Of Win32Exception)(Record.Exception(Sub() f.btDumpearBD.PerformClick()))
-        Dim argumentos = " -u""root"" -p""a""""b%%c\\"" --host=""localhost"" --port=""3306"" --databases ""prueba_admin"""
+        ' The password goes to an option file, which the client tools read as it was typed.
+        Dim opciones = Bat()(0).Split(""""c)(3)
+        Dim argumentos = " --defaults-extra-file=""" & opciones & """ -u""u""""s%%r\\"" --host=""localhost"" --port=""3306"" --databases ""prueba_admin"""
         Assert.Equal({"""D:\mysql\bin\mysqlcheck""" & argumentos & " --auto-repair",
                       """D:\mysql\bin\mysqldump""" & argumentos & " --add-drop-table > ""E:\copias\Datos_lunes.SQL"""}, Bat())
+        Dim leidas = Process.Start(New ProcessStartInfo("my_print_defaults", "--defaults-extra-file=" & opciones & " client") With {.UseShellExecute = False, .RedirectStandardOutput = True}).StandardOutput.ReadToEnd()
+        Assert.Contains("--password=a""b%c;d=e\" & vbLf, leidas)
+        f.Close()
+        Assert.False(File.Exists(opciones))
     End Sub
 
     <Fact>
