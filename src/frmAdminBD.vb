@@ -138,11 +138,17 @@ Public Class frmAdminBD
         dgvIndex.RowHeadersVisible = False
 
 
+        ' Setting cbUnidad raises its SelectedIndexChanged, which fills the default dump path. The
+        ' drives are set before the tool folders below are looked for on them.
+        cbUnidad.SelectedIndex = 0
+        cbUnidadGestionADOdb.SelectedIndex = 0
+        cbUnidadMysql.SelectedIndex = 0
+
         'Ubicación de B.D.
         If Directory.Exists(cbUnidadGestionADOdb.Text & "\gestionado\gestionadodb\bin\") And Directory.Exists("c:\mysql\bin\") Then
             opGestionADO.Checked = False
             opMySQL.Checked = False
-        ElseIf Directory.Exists(cbUnidadMysql.Text & "\gestionado\gestionadodb\bin\") Then
+        ElseIf Directory.Exists(cbUnidadGestionADOdb.Text & "\gestionado\gestionadodb\bin\") Then
             opGestionADO.Checked = True
             opMySQL.Checked = False
         ElseIf Directory.Exists(cbUnidadMysql.Text & "\mysql\bin\") Then
@@ -152,11 +158,6 @@ Public Class frmAdminBD
             opGestionADO.Enabled = False
             opMySQL.Enabled = False
         End If
-
-        ' Setting cbUnidad raises its SelectedIndexChanged, which fills the default dump path.
-        cbUnidad.SelectedIndex = 0
-        cbUnidadGestionADOdb.SelectedIndex = 0
-        cbUnidadMysql.SelectedIndex = 0
     End Sub
 
     Private Sub frmAdminBD_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
@@ -270,11 +271,13 @@ Public Class frmAdminBD
             txtNombreTabla.Text = ""
             btAnularTabla.Visible = True
             btRenombraTabla.Visible = True
-            btAñadirCampo.Visible = True
-            btEliminarCampo.Visible = True
-            btModificarCampo.Visible = True
-            btNuevoIndice.Visible = True
-            btEliminarIndice.Visible = True
+            ' The field and index buttons act on a row of the structure, which a database with no
+            ' tables does not have.
+            btAñadirCampo.Visible = cbTablas.Items.Count > 0
+            btEliminarCampo.Visible = cbTablas.Items.Count > 0
+            btModificarCampo.Visible = cbTablas.Items.Count > 0
+            btNuevoIndice.Visible = cbTablas.Items.Count > 0
+            btEliminarIndice.Visible = cbTablas.Items.Count > 0
             txtNombreTabla.Visible = False
             grupoEjemplo.Visible = False
             grupoRenombrarTabla.Visible = False
@@ -384,12 +387,14 @@ Public Class frmAdminBD
     End Function
 
     ''' <summary>
-    ''' The combo editor gets this handler each time it is shown; SelectedValueChanged removes it
-    ''' after one run, so a type choice sets the defaults once per edit.
+    ''' The combo editor gets this handler each time it is shown, once only, even when an earlier
+    ''' edit left it attached; SelectedValueChanged removes it after one run, so a type choice sets
+    ''' the defaults once per edit.
     ''' </summary>
     Private Sub dgvT_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgvT.EditingControlShowing
         If e.Control.GetType() Is GetType(DataGridViewComboBoxEditingControl) Then
             Dim beep As ComboBox = CType(e.Control, ComboBox)
+            RemoveHandler beep.SelectedValueChanged, AddressOf SelectedValueChanged
             AddHandler beep.SelectedValueChanged, AddressOf SelectedValueChanged
         End If
     End Sub

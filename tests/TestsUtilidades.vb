@@ -92,6 +92,11 @@ Public Class TestsUtilidades
             Assert.Contains(BD & "_nueva", Lista("SHOW DATABASES"))
             Assert.Equal(BD & "_nueva", f.txtBD.Text)
             Assert.Empty(f.cbTablas.Items)
+            ' With no table, no field or index button is there to act on a missing row.
+            f.TabControl1.SelectedIndex = 1
+            For Each boton In {f.btAñadirCampo, f.btModificarCampo, f.btEliminarCampo, f.btNuevoIndice, f.btEliminarIndice}
+                boton.PerformClick()
+            Next
         Finally
             Sql("DROP DATABASE IF EXISTS " & BD & "_nueva")
         End Try
