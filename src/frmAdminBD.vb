@@ -393,9 +393,9 @@ Public Class frmAdminBD
     ''' </summary>
     Private Sub dgvT_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgvT.EditingControlShowing
         If e.Control.GetType() Is GetType(DataGridViewComboBoxEditingControl) Then
-            Dim beep As ComboBox = CType(e.Control, ComboBox)
-            RemoveHandler beep.SelectedValueChanged, AddressOf SelectedValueChanged
-            AddHandler beep.SelectedValueChanged, AddressOf SelectedValueChanged
+            Dim cbTipo As ComboBox = CType(e.Control, ComboBox)
+            RemoveHandler cbTipo.SelectedValueChanged, AddressOf SelectedValueChanged
+            AddHandler cbTipo.SelectedValueChanged, AddressOf SelectedValueChanged
         End If
     End Sub
 
