@@ -702,14 +702,14 @@ Public Class frmAdminBD
 
 
         Dim vsqlValor As String = ""
-        Dim vsqlNombreTabla As String = ""
+        Dim vsqlLongitud As String = ""
         Dim vsqlNombreCampoPrevio As String = ""
         ' An empty value adds no default clause; otherwise the text goes in as typed.
         If txtValorCampo.Text <> "" Then vsqlValor = " default " & txtValorCampo.Text
         If txtLongitudCampo.Text = "" Then
-            vsqlNombreTabla = ""
+            vsqlLongitud = ""
         Else
-            vsqlNombreTabla = "(" & txtLongitudCampo.Text & ")"
+            vsqlLongitud = "(" & txtLongitudCampo.Text & ")"
         End If
 
         If grupoAñadirCampo.Text = "NUEVO CAMPO" Then
@@ -720,7 +720,7 @@ Public Class frmAdminBD
             ElseIf cbPosicion.SelectedIndex = 1 Then
                 vsqlNombreCampoPrevio = " AFTER " & cbCampos.Text
             End If
-            vSQL = "ALTER TABLE " & cbTablas.Text & " ADD " & txtNombreCampo.Text & " " & cbTipoCampo.Text & vsqlNombreTabla & vsqlValor & vsqlNombreCampoPrevio
+            vSQL = "ALTER TABLE " & cbTablas.Text & " ADD " & txtNombreCampo.Text & " " & cbTipoCampo.Text & vsqlLongitud & vsqlValor & vsqlNombreCampoPrevio
             Try
                 obComando = New MySqlCommand(vSQL, cn)
                 obComando.ExecuteNonQuery()
@@ -730,7 +730,7 @@ Public Class frmAdminBD
                 MessageBox.Show(ex.Message)
             End Try
         Else
-            vSQL = "ALTER TABLE " & cbTablas.Text & " CHANGE COLUMN " & dgvT.Item(0, dgvT.CurrentCell.RowIndex).Value & " " & txtNombreCampo.Text & " " & cbTipoCampo.Text & vsqlNombreTabla & vsqlValor
+            vSQL = "ALTER TABLE " & cbTablas.Text & " CHANGE COLUMN " & dgvT.Item(0, dgvT.CurrentCell.RowIndex).Value & " " & txtNombreCampo.Text & " " & cbTipoCampo.Text & vsqlLongitud & vsqlValor
             Try
                 obComando = New MySqlCommand(vSQL, cn)
                 obComando.ExecuteNonQuery()
