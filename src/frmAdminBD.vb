@@ -407,7 +407,6 @@ Public Class frmAdminBD
     Private Sub SelectedValueChanged(ByVal sender As Object, ByVal e As EventArgs)
         Dim cbSender As ComboBox = CType(sender, ComboBox)
         Dim NumFilas As Integer = dgvT.CurrentCell.RowIndex
-        Dim NumColumnas As Integer = dgvT.CurrentCell.ColumnIndex
         If cbSender.Text = "bigint" Then
             dgvT(2, NumFilas).Value = "20"
             dgvT(3, NumFilas).Value = "auto_increment"
