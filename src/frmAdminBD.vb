@@ -904,7 +904,7 @@ Public Class frmAdminBD
     Private Sub btDumpearBD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btDumpearBD.Click
         Dim vpassword As String = ""
         Dim vRuta As String = Environment.CurrentDirectory & "\Dumpea.bat"
-        Dim vRutaVB As String
+        Dim vRutaBin As String
         txtRutaDestino.Text = txtRutaDestino.Text.Replace("é", "e")
         txtRutaDestino.Text = txtRutaDestino.Text.Replace("á", "a")
 
@@ -912,9 +912,9 @@ Public Class frmAdminBD
         ' empty.
         Dim swFich As New System.IO.StreamWriter(vRuta, False)
         If opGestionADO.Checked Then
-            vRutaVB = cbUnidadGestionADOdb.Text & "\gestionado\gestionadodb\bin\"
+            vRutaBin = cbUnidadGestionADOdb.Text & "\gestionado\gestionadodb\bin\"
         ElseIf opMySQL.Checked Then
-            vRutaVB = cbUnidadMysql.Text & "\mysql\bin\"
+            vRutaBin = cbUnidadMysql.Text & "\mysql\bin\"
         Else
             MessageBox.Show("No existe ruta del MySQL. No se puede realizar la copia")
             swFich.Close()
@@ -922,10 +922,10 @@ Public Class frmAdminBD
         End If
 
         If txtContraseña.Text <> "" Then vpassword = " --defaults-extra-file=" & ArgumentoLote(FicheroContraseña())
-        Dim vLinea1 As String = ArgumentoLote(vRutaVB & "mysqlcheck") & vpassword & " -u" & ArgumentoLote(txtUsuario.Text) & " --host=" & ArgumentoLote(txtServidor.Text) & " --port=" & ArgumentoLote(txtPuerto.Text) & " --databases " & ArgumentoLote(txtBD.Text) & " --auto-repair"
+        Dim vLinea1 As String = ArgumentoLote(vRutaBin & "mysqlcheck") & vpassword & " -u" & ArgumentoLote(txtUsuario.Text) & " --host=" & ArgumentoLote(txtServidor.Text) & " --port=" & ArgumentoLote(txtPuerto.Text) & " --databases " & ArgumentoLote(txtBD.Text) & " --auto-repair"
         ' --databases puts CREATE DATABASE and USE into the dump, which btRestauraBD relies on
         ' since it passes no database name.
-        Dim vLinea2 As String = ArgumentoLote(vRutaVB & "mysqldump") & vpassword & " -u" & ArgumentoLote(txtUsuario.Text) & " --host=" & ArgumentoLote(txtServidor.Text) & " --port=" & ArgumentoLote(txtPuerto.Text) & " --databases " & ArgumentoLote(txtBD.Text) & " --add-drop-table > " & ArgumentoLote(txtRutaDestino.Text)
+        Dim vLinea2 As String = ArgumentoLote(vRutaBin & "mysqldump") & vpassword & " -u" & ArgumentoLote(txtUsuario.Text) & " --host=" & ArgumentoLote(txtServidor.Text) & " --port=" & ArgumentoLote(txtPuerto.Text) & " --databases " & ArgumentoLote(txtBD.Text) & " --add-drop-table > " & ArgumentoLote(txtRutaDestino.Text)
         swFich.WriteLine(vLinea1)
         swFich.WriteLine(vLinea2)
         swFich.Close()
@@ -940,7 +940,7 @@ Public Class frmAdminBD
     Private Sub btDumpearTabla_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btDumpearTabla.Click
         Dim vpassword = ""
         Dim titulo As String
-        Dim vRutaVB As String
+        Dim vRutaBin As String
         dlgSave = New SaveFileDialog() ' Configuro el cuadro para guardar archivos           
 
         ' Indica que solo se mostrarán los archivos
@@ -967,9 +967,9 @@ Public Class frmAdminBD
 
         Dim swFich As New System.IO.StreamWriter(vRuta, False)
         If opGestionADO.Checked Then
-            vRutaVB = cbUnidadGestionADOdb.Text & "\gestionado\gestionadodb\bin\"
+            vRutaBin = cbUnidadGestionADOdb.Text & "\gestionado\gestionadodb\bin\"
         ElseIf opMySQL.Checked Then
-            vRutaVB = cbUnidadMysql.Text & "\mysql\bin\"
+            vRutaBin = cbUnidadMysql.Text & "\mysql\bin\"
         Else
             MessageBox.Show("No existe ruta del MySQL. No se puede realizar la copia")
             swFich.Close()
@@ -978,7 +978,7 @@ Public Class frmAdminBD
         If txtContraseña.Text <> "" Then vpassword = " --defaults-extra-file=" & ArgumentoLote(FicheroContraseña())
         ' Database and table are given positionally without --databases, so the file has no USE
         ' line and loads into whichever database btRestaurarTabla names.
-        Dim vLinea1 As String = ArgumentoLote(vRutaVB & "mysqldump") & vpassword & " -u" & ArgumentoLote(txtUsuario.Text) & " --host=" & ArgumentoLote(txtServidor.Text) & " --port=" & ArgumentoLote(txtPuerto.Text) & " " & ArgumentoLote(txtBD.Text) & " " & ArgumentoLote(cbTablas.Text) & " > " & ArgumentoLote(titulo)
+        Dim vLinea1 As String = ArgumentoLote(vRutaBin & "mysqldump") & vpassword & " -u" & ArgumentoLote(txtUsuario.Text) & " --host=" & ArgumentoLote(txtServidor.Text) & " --port=" & ArgumentoLote(txtPuerto.Text) & " " & ArgumentoLote(txtBD.Text) & " " & ArgumentoLote(cbTablas.Text) & " > " & ArgumentoLote(titulo)
         swFich.WriteLine(vLinea1)
         swFich.Close()
 
@@ -988,7 +988,7 @@ Public Class frmAdminBD
     Private Sub btRestaurarTabla_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btRestaurarTabla.Click
         Dim vpassword As String = ""
         Dim titulo As String
-        Dim vRutaVB As String
+        Dim vRutaBin As String
         ofd.Filter = "Archivos SQL (*.SQL)|*.sql|" + _
                   "Archivos de Texto (*.txt)|*.txt"
         ofd.FileName = ""
@@ -1003,9 +1003,9 @@ Public Class frmAdminBD
         Dim vRuta As String = Environment.CurrentDirectory & "\Dumpea.bat"
         Dim swFich As New System.IO.StreamWriter(vRuta, False)
         If opGestionADO.Checked Then
-            vRutaVB = cbUnidadGestionADOdb.Text & "\gestionado\gestionadodb\bin\"
+            vRutaBin = cbUnidadGestionADOdb.Text & "\gestionado\gestionadodb\bin\"
         ElseIf opMySQL.Checked Then
-            vRutaVB = cbUnidadMysql.Text & "\mysql\bin\"
+            vRutaBin = cbUnidadMysql.Text & "\mysql\bin\"
         Else
             MessageBox.Show("No existe ruta del MySQL. No se puede realizar la copia")
             swFich.Close()
@@ -1013,7 +1013,7 @@ Public Class frmAdminBD
         End If
         If txtContraseña.Text <> "" Then vpassword = " --defaults-extra-file=" & ArgumentoLote(FicheroContraseña())
         ' The database name is passed to mysql, so the file is loaded into the database in txtBD.
-        Dim vLinea1 As String = ArgumentoLote(vRutaVB & "mysql") & vpassword & " -u" & ArgumentoLote(txtUsuario.Text) & " --host=" & ArgumentoLote(txtServidor.Text) & " --port=" & ArgumentoLote(txtPuerto.Text) & " " & ArgumentoLote(txtBD.Text) & " < " & ArgumentoLote(titulo)
+        Dim vLinea1 As String = ArgumentoLote(vRutaBin & "mysql") & vpassword & " -u" & ArgumentoLote(txtUsuario.Text) & " --host=" & ArgumentoLote(txtServidor.Text) & " --port=" & ArgumentoLote(txtPuerto.Text) & " " & ArgumentoLote(txtBD.Text) & " < " & ArgumentoLote(titulo)
         swFich.WriteLine(vLinea1)
         swFich.Close()
 
@@ -1023,7 +1023,7 @@ Public Class frmAdminBD
     Private Sub btRestauraBD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btRestauraBD.Click
         Dim vpassword As String = ""
         Dim titulo As String
-        Dim vRutaVB As String
+        Dim vRutaBin As String
         ofd.Filter = "Archivos SQL (*.SQL)|*.sql|" + _
                   "Archivos de Texto (*.txt)|*.txt"
         ofd.FileName = ""
@@ -1039,16 +1039,16 @@ Public Class frmAdminBD
         Dim vRuta As String = Environment.CurrentDirectory & "\Dumpea.bat"
         Dim swFich As New System.IO.StreamWriter(vRuta, False)
         If opGestionADO.Checked Then
-            vRutaVB = cbUnidadGestionADOdb.Text & "\gestionado\gestionadodb\bin\"
+            vRutaBin = cbUnidadGestionADOdb.Text & "\gestionado\gestionadodb\bin\"
         ElseIf opMySQL.Checked Then
-            vRutaVB = cbUnidadMysql.Text & "\mysql\bin\"
+            vRutaBin = cbUnidadMysql.Text & "\mysql\bin\"
         Else
             MessageBox.Show("No existe ruta del MySQL. No se puede realizar la copia")
             swFich.Close()
             Exit Sub
         End If
         If txtContraseña.Text <> "" Then vpassword = " --defaults-extra-file=" & ArgumentoLote(FicheroContraseña())
-        Dim vLinea1 As String = ArgumentoLote(vRutaVB & "mysql") & vpassword & " -u" & ArgumentoLote(txtUsuario.Text) & " --host=" & ArgumentoLote(txtServidor.Text) & " --port=" & ArgumentoLote(txtPuerto.Text) & " < " & ArgumentoLote(titulo)
+        Dim vLinea1 As String = ArgumentoLote(vRutaBin & "mysql") & vpassword & " -u" & ArgumentoLote(txtUsuario.Text) & " --host=" & ArgumentoLote(txtServidor.Text) & " --port=" & ArgumentoLote(txtPuerto.Text) & " < " & ArgumentoLote(titulo)
         swFich.WriteLine(vLinea1)
         swFich.Close()
 
