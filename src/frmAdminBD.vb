@@ -939,7 +939,7 @@ Public Class frmAdminBD
 
     Private Sub btDumpearTabla_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btDumpearTabla.Click
         Dim vpassword = ""
-        Dim titulo As String
+        Dim vArchivo As String
         Dim vRutaBin As String
         dlgSave = New SaveFileDialog() ' Configuro el cuadro para guardar archivos           
 
@@ -957,7 +957,7 @@ Public Class frmAdminBD
 
         ' Pregunto si se seleccionó algún archivo y lo guardo
         If dlgSave.ShowDialog = DialogResult.OK Then
-            titulo = dlgSave.FileName
+            vArchivo = dlgSave.FileName
         Else
             Exit Sub
         End If
@@ -978,7 +978,7 @@ Public Class frmAdminBD
         If txtContraseña.Text <> "" Then vpassword = " --defaults-extra-file=" & ArgumentoLote(FicheroContraseña())
         ' Database and table are given positionally without --databases, so the file has no USE
         ' line and loads into whichever database btRestaurarTabla names.
-        Dim vLinea1 As String = ArgumentoLote(vRutaBin & "mysqldump") & vpassword & " -u" & ArgumentoLote(txtUsuario.Text) & " --host=" & ArgumentoLote(txtServidor.Text) & " --port=" & ArgumentoLote(txtPuerto.Text) & " " & ArgumentoLote(txtBD.Text) & " " & ArgumentoLote(cbTablas.Text) & " > " & ArgumentoLote(titulo)
+        Dim vLinea1 As String = ArgumentoLote(vRutaBin & "mysqldump") & vpassword & " -u" & ArgumentoLote(txtUsuario.Text) & " --host=" & ArgumentoLote(txtServidor.Text) & " --port=" & ArgumentoLote(txtPuerto.Text) & " " & ArgumentoLote(txtBD.Text) & " " & ArgumentoLote(cbTablas.Text) & " > " & ArgumentoLote(vArchivo)
         swFich.WriteLine(vLinea1)
         swFich.Close()
 
@@ -987,14 +987,14 @@ Public Class frmAdminBD
 
     Private Sub btRestaurarTabla_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btRestaurarTabla.Click
         Dim vpassword As String = ""
-        Dim titulo As String
+        Dim vArchivo As String
         Dim vRutaBin As String
         ofd.Filter = "Archivos SQL (*.SQL)|*.sql|" + _
                   "Archivos de Texto (*.txt)|*.txt"
         ofd.FileName = ""
         ' Pregunto si se seleccionó algún archivo
         If ofd.ShowDialog = DialogResult.OK Then
-            titulo = ofd.FileName
+            vArchivo = ofd.FileName
         Else
             Exit Sub
         End If
@@ -1013,7 +1013,7 @@ Public Class frmAdminBD
         End If
         If txtContraseña.Text <> "" Then vpassword = " --defaults-extra-file=" & ArgumentoLote(FicheroContraseña())
         ' The database name is passed to mysql, so the file is loaded into the database in txtBD.
-        Dim vLinea1 As String = ArgumentoLote(vRutaBin & "mysql") & vpassword & " -u" & ArgumentoLote(txtUsuario.Text) & " --host=" & ArgumentoLote(txtServidor.Text) & " --port=" & ArgumentoLote(txtPuerto.Text) & " " & ArgumentoLote(txtBD.Text) & " < " & ArgumentoLote(titulo)
+        Dim vLinea1 As String = ArgumentoLote(vRutaBin & "mysql") & vpassword & " -u" & ArgumentoLote(txtUsuario.Text) & " --host=" & ArgumentoLote(txtServidor.Text) & " --port=" & ArgumentoLote(txtPuerto.Text) & " " & ArgumentoLote(txtBD.Text) & " < " & ArgumentoLote(vArchivo)
         swFich.WriteLine(vLinea1)
         swFich.Close()
 
@@ -1022,7 +1022,7 @@ Public Class frmAdminBD
 
     Private Sub btRestauraBD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btRestauraBD.Click
         Dim vpassword As String = ""
-        Dim titulo As String
+        Dim vArchivo As String
         Dim vRutaBin As String
         ofd.Filter = "Archivos SQL (*.SQL)|*.sql|" + _
                   "Archivos de Texto (*.txt)|*.txt"
@@ -1030,7 +1030,7 @@ Public Class frmAdminBD
 
         ' Pregunta si se seleccionó algún archivo
         If ofd.ShowDialog = DialogResult.OK Then
-            titulo = ofd.FileName
+            vArchivo = ofd.FileName
         Else
             Exit Sub
         End If
@@ -1048,13 +1048,13 @@ Public Class frmAdminBD
             Exit Sub
         End If
         If txtContraseña.Text <> "" Then vpassword = " --defaults-extra-file=" & ArgumentoLote(FicheroContraseña())
-        Dim vLinea1 As String = ArgumentoLote(vRutaBin & "mysql") & vpassword & " -u" & ArgumentoLote(txtUsuario.Text) & " --host=" & ArgumentoLote(txtServidor.Text) & " --port=" & ArgumentoLote(txtPuerto.Text) & " < " & ArgumentoLote(titulo)
+        Dim vLinea1 As String = ArgumentoLote(vRutaBin & "mysql") & vpassword & " -u" & ArgumentoLote(txtUsuario.Text) & " --host=" & ArgumentoLote(txtServidor.Text) & " --port=" & ArgumentoLote(txtPuerto.Text) & " < " & ArgumentoLote(vArchivo)
         swFich.WriteLine(vLinea1)
         swFich.Close()
 
         ' The confirmation comes after Dumpea.bat is written; declining leaves the file on disk
         ' until the form closes.
-        If MessageBox.Show("Estas Seguro de Restaurar la Base de Datos (" & titulo & ")", "SE ELIMINARAN LOS DATOS ACTUALES", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button2) <> MsgBoxResult.Yes Then Exit Sub
+        If MessageBox.Show("Estas Seguro de Restaurar la Base de Datos (" & vArchivo & ")", "SE ELIMINARAN LOS DATOS ACTUALES", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button2) <> MsgBoxResult.Yes Then Exit Sub
         Process.Start(vRuta)
     End Sub
 
