@@ -334,34 +334,34 @@ Public Class frmAdminBD
             ' spare rows stay blank.
             If obTabla.Rows.Count > 0 Then
                 dgvIndex.RowCount = obTabla.Rows.Count + 1
-                Dim SP As Integer = 0
-                Dim IP As Integer = 0
+                Dim FilaIndice As Integer = 0
+                Dim FilaPrevia As Integer = 0
                 Dim IndexAnt As String = ""
                 Dim CamposActuales As String = ""
                 For Each FilaDatos As DataRow In obTabla.Rows
-                    ' IP only marks the first row; it seeds the running key so that row's column
-                    ' is not joined twice.
-                    If IP = 0 Then
+                    ' FilaPrevia is 0 only on the first row, which seeds the running key so that its
+                    ' column is not joined twice.
+                    If FilaPrevia = 0 Then
                         IndexAnt = FilaDatos(2)
                         CamposActuales = FilaDatos(4)
                     End If
                     If IndexAnt <> FilaDatos(2) Then
-                        dgvIndex.Item(0, SP).Value = IndexAnt
-                        dgvIndex.Item(1, SP).Value = CamposActuales
-                        SP += 1
+                        dgvIndex.Item(0, FilaIndice).Value = IndexAnt
+                        dgvIndex.Item(1, FilaIndice).Value = CamposActuales
+                        FilaIndice += 1
                         IndexAnt = FilaDatos(2)
                         CamposActuales = FilaDatos(4)
                     Else
-                        If IP > 0 Then
+                        If FilaPrevia > 0 Then
                             CamposActuales = CamposActuales & "," & FilaDatos(4)
                         End If
                     End If
-                    IP = 1
+                    FilaPrevia = 1
                 Next
                 ' The last group has no following row to flush it, so it is written after the
                 ' loop.
-                dgvIndex.Item(0, SP).Value = IndexAnt
-                dgvIndex.Item(1, SP).Value = CamposActuales
+                dgvIndex.Item(0, FilaIndice).Value = IndexAnt
+                dgvIndex.Item(1, FilaIndice).Value = CamposActuales
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message)
